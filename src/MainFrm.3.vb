@@ -362,7 +362,7 @@ Partial Public Class MainFrm
     Private Sub NewGameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NewGameToolStripMenuItem.Click
         If GameStage = "Running" Then
             Dim Answer As MsgBoxResult
-            Answer = MsgBox("Realy stop current game and reset board?", vbYesNo Or vbQuestion, caption:="Game interrupted by user")
+            Answer = MsgBox("Realy stop current game and reset board?", vbYesNo Or vbQuestion, Title:="Game interrupted by user")
             If Answer = vbYes Then
                 ChoosePlayers.ShowDialog()
                 ' ChoosePlayers reports a cancel through the shared CancelWasPressed flag. It is
@@ -394,7 +394,7 @@ Partial Public Class MainFrm
     Private Sub pb_new_Click(sender As Object, e As EventArgs) Handles pb_new.Click
         If GameStage = "Running" Then
             Dim Answer As MsgBoxResult
-            Answer = MsgBox("Realy stop current game and reset board?", vbYesNo Or vbQuestion, caption:="Game interrupted by user")
+            Answer = MsgBox("Realy stop current game and reset board?", vbYesNo Or vbQuestion, Title:="Game interrupted by user")
             If Answer = vbYes Then
                 ChoosePlayers.ShowDialog()
                 If CancelWasPressed Then
@@ -564,7 +564,7 @@ Partial Public Class MainFrm
     Private Sub LoadPreviousGame_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem6.Click
         If GameStage = "Running" Then
             Dim Answer As MsgBoxResult
-            Answer = MsgBox("Realy stop current game and restore a previous game?", vbYesNo Or vbQuestion, caption:="Game interrupted by user")
+            Answer = MsgBox("Realy stop current game and restore a previous game?", vbYesNo Or vbQuestion, Title:="Game interrupted by user")
             ' When a game is running, only a Yes lets the restore dialog open.
             Select Case Answer
                 Case MsgBoxResult.Cancel
@@ -617,7 +617,7 @@ Partial Public Class MainFrm
     Private Sub ExitGameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitGameToolStripMenuItem.Click
         If GameStage = "Running" Then
             Dim Answer As MsgBoxResult
-            Answer = MsgBox(" Please confirm to Stop and Exit this game.", vbOKCancel Or vbQuestion, caption:="DuodecimScripta asks:")
+            Answer = MsgBox(" Please confirm to Stop and Exit this game.", vbOKCancel Or vbQuestion, Title:="DuodecimScripta asks:")
             If Answer = vbOK OrElse Answer = vbYes Then
                 ' GameStage is set to Idle before closing so that code run during the close sees
                 ' the game as stopped.

@@ -6,8 +6,8 @@ Module MainMod
         ByVal PawnInx As Integer,
         ByVal PawnInxOnDestination As Integer)
 
-        Dim PawnSource As Pawn = Pawns(PawnInx)
-        Dim PawnDestination As Pawn = Pawns(PawnInxOnDestination)
+        Dim PawnSource As PawnRecord = Pawns(PawnInx)
+        Dim PawnDestination As PawnRecord = Pawns(PawnInxOnDestination)
 
         MainFrm.swapfield.Visible = True
 
@@ -42,7 +42,7 @@ Module MainMod
             Dim DragInx As Integer = GetPawnInx(pb_source)
 
             Dim DropInx As Integer = -1
-            Dim PawnDestination As Pawn
+            Dim PawnDestination As PawnRecord
 
             Dim OpponentColor As String = ""
             Dim txt As String
