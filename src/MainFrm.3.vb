@@ -438,7 +438,7 @@ Partial Public Class MainFrm
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
         ' The help file is looked up next to the executable named in the first command-line
         ' argument, so Rules.chm must ship in the same folder.
-        Dim appPath As String = IO.Path.GetDirectoryName(System.Environment.GetCommandLineArgs(0)) & "\" & "Rules.chm"
+        Dim appPath As String = IO.Path.Combine(IO.Path.GetDirectoryName(System.Environment.GetCommandLineArgs(0)), "Rules.chm")
         Help.ShowHelp(Me, appPath)
     End Sub
 
