@@ -288,15 +288,15 @@ Module SQL
     End Function
 
     ''' <summary>
-    ''' Stores one save record for game ID. SpinnerState is stored as 1 when the spinner button is
-    ''' enabled at the moment of saving.
+    ''' Stores one save record for game ID. SpinnerState is stored as 1 when a throw is awaited at
+    ''' the moment of saving.
     ''' </summary>
     Public Function WriteToSaveGames(ByRef ID As Integer, ByRef Description As String) As Boolean
         Dim ret As Boolean = False
         ' This format sorts as text in time order, for example "2019-03-07 14:05:09".
         Dim MyNow As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
         Dim MySpinnerState As String = "0"
-        If MainFrm.btn_spinner.Enabled Then MySpinnerState = "1"
+        If Waiting4Dice Then MySpinnerState = "1"
 
         Try
             If Connect.State = ConnectionState.Closed Then Connect.Open()
