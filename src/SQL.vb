@@ -7,7 +7,7 @@ Module SQL
     ''' non-null first column was read. An INX outside the bounds of Pawns throws, and the handler
     ''' then returns False.
     ''' </summary>
-    Function Get_Pawns(MySQL) As Boolean
+    Function Get_Pawns(MySQL As String, GameID As Integer) As Boolean
         Dim Succes As Boolean = False
         Dim INX As Integer
         Dim MyCurrentLocation As String = ""
@@ -32,6 +32,7 @@ Module SQL
             If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim myCMD As SQLiteCommand = Connect.CreateCommand
             myCMD.CommandText = MySQL
+            myCMD.Parameters.AddWithValue("@ID", GameID)
             Dim reader As SQLiteDataReader = myCMD.ExecuteReader()
 
             While reader.Read()
@@ -82,7 +83,7 @@ Module SQL
     ''' Fills PlayerSequence by INX in the same way Get_Pawns fills Pawns. It returns True only if
     ''' at least one row was read.
     ''' </summary>
-    Function Get_player(MySQL As String) As Boolean
+    Function Get_player(MySQL As String, GameID As Integer) As Boolean
         Dim Succes As Boolean = False
 
         '------INX------- 0
@@ -100,6 +101,7 @@ Module SQL
             Dim INX As Integer
             Dim myCMD As SQLiteCommand = Connect.CreateCommand
             myCMD.CommandText = MySQL
+            myCMD.Parameters.AddWithValue("@ID", GameID)
             Dim reader As SQLiteDataReader = myCMD.ExecuteReader()
 
             While reader.Read()
@@ -193,7 +195,7 @@ Module SQL
     ''' there is no row or an error occurs, the slot keeps whatever it held before, so callers must
     ''' check Succes rather than the returned record. TIMESTAMP is not read back.
     ''' </summary>
-    Function Get_SaveGames(MySQL As String, ByRef Succes As Boolean) As SavegamesRecord
+    Function Get_SaveGames(MySQL As String, ByRef Succes As Boolean, GameID As Integer) As SavegamesRecord
 
         '       ------ID------- 0
         '       -TIMESTAMP - 1
@@ -209,6 +211,7 @@ Module SQL
             If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim myCMD As SQLiteCommand = Connect.CreateCommand
             myCMD.CommandText = MySQL
+            myCMD.Parameters.AddWithValue("@ID", GameID)
             Dim reader As SQLiteDataReader = myCMD.ExecuteReader()
 
             reader.Read()
@@ -350,10 +353,43 @@ Module SQL
     End Sub
 
     ''' <summary>
+    ''' Lists every saved game (ID, time stamp, description) in the restore and remove dialogs.
+    ''' </summary>
+    Function Get_SaveGameList(lv As ListView) As Boolean
+        Dim Succes As Boolean = False
+        Try
+            lv.Items.Clear()
+            If Connect.State = ConnectionState.Closed Then Connect.Open()
+            Dim myCMD As SQLiteCommand = Connect.CreateCommand
+            myCMD.CommandText = "select ID, TIMESTAMP, DESCRIPTION from SaveGames order by ID"
+            Dim reader As SQLiteDataReader = myCMD.ExecuteReader()
+
+            While reader.Read()
+                Dim lvi As ListViewItem = New ListViewItem
+                With lvi
+                    .Text = reader.GetInt32(0).ToString
+                    .SubItems.Add(reader.GetString(1))
+                    .SubItems.Add(reader.GetString(2))
+                End With
+                lv.Items.Add(lvi)
+            End While
+            Succes = True
+
+            myCMD.Dispose()
+            reader.Close()
+            reader.Dispose()
+        Catch ex As Exception
+            If Debugrun Then WriteLog("[Get_SaveGameList] error: " & ex.Message)
+            MsgBox("[Get_SaveGameList] error: " & ex.Message, MsgBoxStyle.Exclamation, "Senet-Ur says:")
+        End Try
+        Get_SaveGameList = Succes
+    End Function
+
+    ''' <summary>
     ''' Runs the caller's statement. It returns True whenever the statement runs without error, even
     ''' if no rows were deleted.
     ''' </summary>
-    Public Function RemoveSaveGame(SQLCmd As String) As Boolean
+    Public Function RemoveSaveGame(SQLCmd As String, GameID As Integer) As Boolean
         RemoveSaveGame = False
         Dim succes As Boolean = False
         Try
@@ -363,6 +399,7 @@ Module SQL
 
             Dim myCMD As SQLiteCommand = Connect.CreateCommand
             myCMD.CommandText = SQLCmd
+            myCMD.Parameters.AddWithValue("@ID", GameID)
             myCMD.ExecuteNonQuery()
             myCMD.Dispose()
             succes = True

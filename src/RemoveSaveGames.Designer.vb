@@ -1,0 +1,124 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class RemoveSaveGames
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.lv = New System.Windows.Forms.ListView()
+        Me.ID = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.TimeStamp = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.Description = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.btn_remove = New System.Windows.Forms.Button()
+        Me.btn_exit = New System.Windows.Forms.Button()
+        Me.lbl_status = New System.Windows.Forms.StatusStrip()
+        Me.status = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.lbl_status.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'lv
+        '
+        Me.lv.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ID, Me.TimeStamp, Me.Description})
+        Me.lv.FullRowSelect = True
+        Me.lv.HideSelection = False
+        Me.lv.Location = New System.Drawing.Point(12, 12)
+        Me.lv.MultiSelect = False
+        Me.lv.Name = "lv"
+        Me.lv.Size = New System.Drawing.Size(410, 180)
+        Me.lv.TabIndex = 0
+        Me.lv.UseCompatibleStateImageBehavior = False
+        Me.lv.View = System.Windows.Forms.View.Details
+        '
+        'ID
+        '
+        Me.ID.Text = "ID"
+        Me.ID.Width = 40
+        '
+        'TimeStamp
+        '
+        Me.TimeStamp.Text = "Time stamp"
+        Me.TimeStamp.Width = 120
+        '
+        'Description
+        '
+        Me.Description.Text = "Description"
+        Me.Description.Width = 230
+        '
+        'btn_remove
+        '
+        Me.btn_remove.Location = New System.Drawing.Point(441, 12)
+        Me.btn_remove.Name = "btn_remove"
+        Me.btn_remove.Size = New System.Drawing.Size(88, 27)
+        Me.btn_remove.TabIndex = 1
+        Me.btn_remove.Text = "Remove"
+        Me.btn_remove.UseVisualStyleBackColor = True
+        '
+        'btn_exit
+        '
+        Me.btn_exit.Location = New System.Drawing.Point(441, 46)
+        Me.btn_exit.Name = "btn_exit"
+        Me.btn_exit.Size = New System.Drawing.Size(88, 27)
+        Me.btn_exit.TabIndex = 2
+        Me.btn_exit.Text = "Exit"
+        Me.btn_exit.UseVisualStyleBackColor = True
+        '
+        'lbl_status
+        '
+        Me.lbl_status.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.status})
+        Me.lbl_status.Location = New System.Drawing.Point(0, 204)
+        Me.lbl_status.Name = "lbl_status"
+        Me.lbl_status.Size = New System.Drawing.Size(558, 22)
+        Me.lbl_status.TabIndex = 98
+        Me.lbl_status.Text = "StatusStrip1"
+        '
+        'status
+        '
+        Me.status.Name = "status"
+        Me.status.Size = New System.Drawing.Size(0, 17)
+        '
+        'RemoveSaveGames
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(558, 226)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.lv)
+        Me.Controls.Add(Me.btn_remove)
+        Me.Controls.Add(Me.btn_exit)
+        Me.Controls.Add(Me.lbl_status)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.Name = "RemoveSaveGames"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Remove a saved Game"
+        Me.lbl_status.ResumeLayout(False)
+        Me.lbl_status.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents lv As ListView
+    Friend WithEvents ID As ColumnHeader
+    Friend WithEvents TimeStamp As ColumnHeader
+    Friend WithEvents Description As ColumnHeader
+    Friend WithEvents btn_remove As Button
+    Friend WithEvents btn_exit As Button
+    Friend WithEvents lbl_status As StatusStrip
+    Friend WithEvents status As ToolStripStatusLabel
+End Class
