@@ -417,6 +417,7 @@ Module Init
             ' "pb_new", such as pb_new itself, keeps its image.
             If InStr("prcxz", Left(element.Name, 1)) <> 0 And InStr("pb_new", element.Name) = 0 Then
                 element.Image = Nothing
+                element.Tag = ""
             End If
         Next element
         MainFrm.purple_home1.Image = graphics.purple_40.Image

@@ -64,11 +64,12 @@ Module MainMod
             MainFrm.r23.Image = Nothing
             MainFrm.p23.Image = Nothing
 
-            ' Clearing PossibleMoves marks the current throw as used.
-            If PossibleMoves IsNot Nothing Then
+            ' Clearing both move lists marks the current throw as used.
+            If PossibleMoves IsNot Nothing Or PossibleBackWardsMoves IsNot Nothing Then
                 'bestemming en eventueel slag gelukt
 
                 PossibleMoves = Nothing
+                PossibleBackWardsMoves = Nothing
                 MainFrm.moves.Enabled = False
                 MainFrm.moves.Image = graphics.moves_disabled.Image
 
@@ -843,8 +844,8 @@ Module MainMod
 
                 If Debugrun Then WriteLog("[ValidateMoveBackwards] prefix=" & prefix & " en Huidignummer=" & HuidigeNummer & " Bestemming=" & BestemmingNummer)
 
-                ' Going below 0, the home position, is invalid.
-                If BestemmingNummer < 0 Then
+                ' A backward move ends on cell 1 at the lowest.
+                If BestemmingNummer < 1 Then
                     valid = False
                 Else
 
