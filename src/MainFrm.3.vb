@@ -603,6 +603,11 @@ Partial Public Class MainFrm
         btn_stop.Enabled = False
     End Sub
 
+    Private Sub btn_clear_Click(sender As Object, e As EventArgs) Handles btn_clear.Click
+        ' Empties the Game Info list; the game goes on logging into it.
+        lst_log.Items.Clear()
+    End Sub
+
     Private Sub btn_stop_MouseEnter(sender As Object, e As System.EventArgs) Handles btn_stop.MouseEnter
         If GameStage = "Running" Then btn_stop.Image = graphics.pb_stop_gotfocus.Image
     End Sub
