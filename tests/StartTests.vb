@@ -3,6 +3,8 @@ Public Class StartTests
     <Fact>
     Sub LoadSetsUpPlayersAndPawnsAtHome()
         Ui.Run(Sub()
+                   ' A new main window, whose Load runs as the program's start runs it.
+                   Ui.Forms.MainFrm.Close()
                    Dim Frm As MainFrm = Ui.Forms.MainFrm
                    For I As Integer = 0 To 6
                        Assert.Equal("red_home" & (I + 1), Pawns(I).MyCurrentLocation.Name)

@@ -24,7 +24,10 @@ Module Ui
         Return t
     End Function
 
+    Private Stuck As Boolean = False
+
     Sub Run(Test As Action)
+        If Stuck Then Throw New TimeoutException("An earlier test left the test thread waiting in a message box.")
         Dim Failure As ExceptionDispatchInfo = Nothing
         Dim Done As New ManualResetEventSlim()
         Work.Add(Sub()
@@ -36,7 +39,10 @@ Module Ui
                          Done.Set()
                      End Try
                  End Sub)
-        If Not Done.Wait(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("The test did not end: a message box may wait for a click.")
+        If Not Done.Wait(TimeSpan.FromSeconds(60)) Then
+            Stuck = True
+            Throw New TimeoutException("The test did not end: a message box may wait for a click.")
+        End If
         If Failure IsNot Nothing Then Failure.Throw()
     End Sub
 
@@ -50,4 +56,51 @@ Module Ui
             Return Global.Senet_Ur.My.MyProject.Forms
         End Get
     End Property
+
+    '''<summary>A new game between two human players, Red to play, as File > New Game leaves it.</summary>
+    Sub NewGame()
+        Forms.MainFrm.Activate()
+        InitPlayers()
+        SetUpNewgame()
+        MovingForWards = True
+    End Sub
+
+    '''<summary>Puts pawn Inx on Cell with the Tags that the moving code gives them.</summary>
+    Sub Place(Inx As Integer, Cell As PictureBox)
+        Pawns(Inx).MyCurrentLocation.Tag = ""
+        Pawns(Inx).MyCurrentLocation = Cell
+        Cell.Tag = Pawns(Inx).MyBaseLocation.Name
+    End Sub
+
+    '''<summary>Bears pawn Inx off onto its finish cell.</summary>
+    Sub Finish(Inx As Integer)
+        Pawns(Inx).MyCurrentLocation.Tag = ""
+        Pawns(Inx).MyCurrentLocation = Pawns(Inx).MyFinishLocation
+        Pawns(Inx).Finished = True
+    End Sub
+
+    '''<summary>Clicks the spinner and waits until its timer has drawn the score.</summary>
+    Sub Spin()
+        Forms.MainFrm.btn_spinner_Click(Nothing, Nothing)
+        Dim Until As Date = Now.AddSeconds(10)
+        While Waiting4Dice And Now < Until
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+    End Sub
+
+    '''<summary>Raises the Click event of a control, as a click of the mouse does.</summary>
+    Sub Click(Target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
+    End Sub
+
+    '''<summary>Runs Act once a dialog that is about to be shown modally is open.</summary>
+    Sub OnDialog(Act As Action)
+        Dim Tick As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler Tick.Tick, Sub()
+                                  Tick.Stop()
+                                  Act()
+                              End Sub
+        Tick.Start()
+    End Sub
 End Module
