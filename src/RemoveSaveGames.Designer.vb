@@ -54,12 +54,12 @@ Partial Class RemoveSaveGames
         'TimeStamp
         '
         Me.TimeStamp.Text = "Time stamp"
-        Me.TimeStamp.Width = 120
+        Me.TimeStamp.Width = 140
         '
         'Description
         '
         Me.Description.Text = "Description"
-        Me.Description.Width = 230
+        Me.Description.Width = 210
         '
         'btn_remove
         '

@@ -55,12 +55,12 @@ Partial Class Restoregame
         'TimeStamp
         '
         Me.TimeStamp.Text = "Time stamp"
-        Me.TimeStamp.Width = 120
+        Me.TimeStamp.Width = 140
         '
         'Description
         '
         Me.Description.Text = "Description"
-        Me.Description.Width = 230
+        Me.Description.Width = 210
         '
         'btn_restore
         '
