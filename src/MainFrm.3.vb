@@ -452,9 +452,14 @@ Partial Public Class MainFrm
             ' of raising an exception.
             Dim filePath As String = System.IO.Path.Combine(My.Application.Info.DirectoryPath, "senet-ur.pdf")
             If IO.File.Exists(filePath) Then
-                ' Process.Start opens the file with the program associated with .pdf. If no such
-                ' program exists, it throws, and the message box below reports that.
-                Process.Start(filePath)
+                ' Under Mono the file is handed to xdg-open, which opens the desktop's PDF viewer;
+                ' elsewhere Process.Start opens it with the program associated with .pdf. If that
+                ' fails, it throws, and the message box below reports that.
+                If Environment.OSVersion.Platform = PlatformID.Unix Then
+                    Process.Start("xdg-open", """" & filePath & """")
+                Else
+                    Process.Start(filePath)
+                End If
             Else
                 MsgBox("PDF file not found", MsgBoxStyle.Information, "The game says:")
             End If
