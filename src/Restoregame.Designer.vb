@@ -27,7 +27,6 @@ Partial Class Restoregame
         Me.TimeStamp = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.Description = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.btn_restore = New System.Windows.Forms.Button()
-        Me.btn_exit = New System.Windows.Forms.Button()
         Me.btn_cancel = New System.Windows.Forms.Button()
         Me.lbl_status = New System.Windows.Forms.StatusStrip()
         Me.status = New System.Windows.Forms.ToolStripStatusLabel()
@@ -71,21 +70,12 @@ Partial Class Restoregame
         Me.btn_restore.Text = "Restore Game"
         Me.btn_restore.UseVisualStyleBackColor = True
         '
-        'btn_exit
-        '
-        Me.btn_exit.Location = New System.Drawing.Point(441, 46)
-        Me.btn_exit.Name = "btn_exit"
-        Me.btn_exit.Size = New System.Drawing.Size(88, 27)
-        Me.btn_exit.TabIndex = 2
-        Me.btn_exit.Text = "Exit"
-        Me.btn_exit.UseVisualStyleBackColor = True
-        '
         'btn_cancel
         '
-        Me.btn_cancel.Location = New System.Drawing.Point(441, 80)
+        Me.btn_cancel.Location = New System.Drawing.Point(441, 46)
         Me.btn_cancel.Name = "btn_cancel"
         Me.btn_cancel.Size = New System.Drawing.Size(88, 27)
-        Me.btn_cancel.TabIndex = 3
+        Me.btn_cancel.TabIndex = 2
         Me.btn_cancel.Text = "Cancel"
         Me.btn_cancel.UseVisualStyleBackColor = True
         '
@@ -111,7 +101,6 @@ Partial Class Restoregame
         Me.ControlBox = False
         Me.Controls.Add(Me.lv)
         Me.Controls.Add(Me.btn_restore)
-        Me.Controls.Add(Me.btn_exit)
         Me.Controls.Add(Me.btn_cancel)
         Me.Controls.Add(Me.lbl_status)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -129,7 +118,6 @@ Partial Class Restoregame
     Friend WithEvents TimeStamp As ColumnHeader
     Friend WithEvents Description As ColumnHeader
     Friend WithEvents btn_restore As Button
-    Friend WithEvents btn_exit As Button
     Friend WithEvents btn_cancel As Button
     Friend WithEvents lbl_status As StatusStrip
     Friend WithEvents status As ToolStripStatusLabel

@@ -18,11 +18,6 @@ Public Class Restoregame
         End If
     End Sub
 
-    Private Sub btn_exit_Click(sender As Object, e As EventArgs) Handles btn_exit.Click
-        If Init.Connect.State = Data.ConnectionState.Open Then Init.Connect.Close()
-        Me.Close()
-    End Sub
-
     Private Sub btn_cancel_Click(sender As Object, e As EventArgs) Handles btn_cancel.Click
         If Init.Connect.State = Data.ConnectionState.Open Then Init.Connect.Close()
         Init.CancelWasPressed = True
