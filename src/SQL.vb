@@ -414,6 +414,7 @@ Module SQL
     ''' <summary>
     ''' Hands out the next game number. It reads the highest NEXTVAL, stores that value plus one,
     ''' then deletes every lower row, so the table is left holding the new number as its maximum.
+    ''' When a step fails it returns -1.
     ''' </summary>
     Function GME_SEQ1_NEXTVAL() As Integer
         Dim id As Integer = -1
@@ -456,7 +457,7 @@ Module SQL
 
         Catch ex As Exception
             MsgBox("[GME_SEQ1_NEXTVAL] error: " & ex.Message, MsgBoxStyle.Exclamation, "Backgammon says:")
-            GME_SEQ1_NEXTVAL = -1
+            NU_ID = -1
         End Try
         GME_SEQ1_NEXTVAL = NU_ID
     End Function

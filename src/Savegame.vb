@@ -101,6 +101,8 @@ Public Class Savegame
         Init.CancelWasPressed = False
         ' The save steps run CInt on this text, so it must be numeric.
         txt_game_id.Text = SQL.GME_SEQ1_NEXTVAL
+        ' -1 means that no game number could be stored, so this game cannot be saved under it.
+        If txt_game_id.Text = "-1" Then btn_save.Enabled = False
         txt_description.Select()
     End Sub
 End Class

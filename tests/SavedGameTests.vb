@@ -75,6 +75,33 @@ Public Class SavedGameTests
     End Sub
 
     <Fact>
+    Sub NoGameNumberWhileTheDatabaseIsLocked()
+        Ui.Run(Sub()
+                   UseCopyOfShippedDatabase()
+                   Connect = New SQLiteConnection(Connect.ConnectionString & "Default Timeout=1;")
+                   Dim ID As Integer = SQL.GME_SEQ1_NEXTVAL()
+                   Dim Shown As String
+                   Dim SaveEnabled As Boolean
+                   ' Another program holds the write lock while the Savegame dialog opens.
+                   Using Other As New SQLiteConnection(Connect.ConnectionString)
+                       Other.Open()
+                       Using Lock As SQLiteCommand = Other.CreateCommand()
+                           Lock.CommandText = "begin immediate"
+                           Lock.ExecuteNonQuery()
+                       End Using
+                       Ui.OnMessageBox()
+                       Ui.Forms.Savegame.Show()
+                       Shown = Ui.Forms.Savegame.txt_game_id.Text
+                       SaveEnabled = Ui.Forms.Savegame.btn_save.Enabled
+                       Ui.Forms.Savegame.btn_exit.PerformClick()
+                   End Using
+                   Assert.Equal("-1", Shown)
+                   Assert.False(SaveEnabled)
+                   Assert.Equal(ID + 1, SQL.GME_SEQ1_NEXTVAL())
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub RestoreGamePutsTheSavedGameBack()
         Ui.Run(Sub()
                    UseCopyOfShippedDatabase()

@@ -103,4 +103,19 @@ Module Ui
                               End Sub
         Tick.Start()
     End Sub
+
+    '''<summary>Closes the next message box that is shown, as a click on its OK button does.</summary>
+    Sub OnMessageBox()
+        Dim Tick As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler Tick.Tick, Sub()
+                                  For Each Box As Form In Application.OpenForms
+                                      If Box.GetType().Name = "MessageBoxForm" Then
+                                          Tick.Stop()
+                                          Box.Close()
+                                          Exit For
+                                      End If
+                                  Next
+                              End Sub
+        Tick.Start()
+    End Sub
 End Module
