@@ -14,6 +14,9 @@ Public Class Savegame
             Exit Sub
         Else
             Me.Cursor = Cursors.AppStarting
+            ' Save is off while the steps run, so a click let through by a status update cannot
+            ' write the same game ID again.
+            btn_save.Enabled = False
             btn_cancel.Enabled = False
             btn_exit.Enabled = False
             Dim SavingError As Boolean = False
@@ -27,6 +30,7 @@ Public Class Savegame
                 Me.Cursor = Cursors.Default
                 MsgBox("Could not save Meta Game Data")
                 Meld("Cannot continue save without correctly Stored Meta Game data.")
+                btn_save.Enabled = True
                 btn_cancel.Enabled = True
                 btn_exit.Enabled = True
                 Exit Sub

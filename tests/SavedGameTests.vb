@@ -18,7 +18,10 @@ Public Class SavedGameTests
         Connect = New SQLiteConnection("Data Source=" & Copy & ";version=3;")
     End Sub
 
-    ''' <summary>Saves, through the Savegame dialog, a game in which Red has moved a piece to r3.</summary>
+    ''' <summary>
+    ''' Saves, through the Savegame dialog, a game in which Red has moved a piece to r3. Save is
+    ''' clicked twice, the second click waiting in the queue while the first save runs.
+    ''' </summary>
     Private Shared Function SaveAGame() As Integer
         Ui.NewGame()
         PlayerSequence(1).myAlias = "Bob"
@@ -30,6 +33,7 @@ Public Class SavedGameTests
                         With Ui.Forms.Savegame
                             ID = CInt(.txt_game_id.Text)
                             .txt_description.Text = "a test game"
+                            .BeginInvoke(New MethodInvoker(AddressOf .btn_save.PerformClick))
                             .btn_save.PerformClick()
                             Status = .status.Text
                             .btn_exit.PerformClick()
@@ -54,6 +58,7 @@ Public Class SavedGameTests
         Ui.Run(Sub()
                    UseCopyOfShippedDatabase()
                    Dim ID As Integer = SaveAGame()
+                   Assert.Equal(1, CountRows("SaveGames", "ID", ID))
                    Assert.Equal(ID + 1, SQL.GME_SEQ1_NEXTVAL())
 
                    InitPlayers()
