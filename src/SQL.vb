@@ -27,13 +27,14 @@ Module SQL
 
         'ALL - 0,1,2,3,4,5,6,7,8
 
+        Dim reader As SQLiteDataReader = Nothing
         Try
 
             If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim myCMD As SQLiteCommand = Connect.CreateCommand
             myCMD.CommandText = MySQL
             myCMD.Parameters.AddWithValue("@ID", GameID)
-            Dim reader As SQLiteDataReader = myCMD.ExecuteReader()
+            reader = myCMD.ExecuteReader()
 
             While reader.Read()
                 If reader.HasRows = True Then
@@ -71,6 +72,7 @@ Module SQL
             reader.Close()
             reader.Dispose()
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
             Succes = False
             If Debugrun Then WriteLog("[Get_Pawns] error: " & ex.Message)
             MsgBox("[Get_Pawns] error: " & ex.Message, MsgBoxStyle.Exclamation, "Backgammon says:")
@@ -95,6 +97,7 @@ Module SQL
 
         'ALL - 0,1,2,3,4
 
+        Dim reader As SQLiteDataReader = Nothing
         Try
 
             If Connect.State = ConnectionState.Closed Then Connect.Open()
@@ -102,7 +105,7 @@ Module SQL
             Dim myCMD As SQLiteCommand = Connect.CreateCommand
             myCMD.CommandText = MySQL
             myCMD.Parameters.AddWithValue("@ID", GameID)
-            Dim reader As SQLiteDataReader = myCMD.ExecuteReader()
+            reader = myCMD.ExecuteReader()
 
             While reader.Read()
                 If reader.HasRows = True Then
@@ -121,6 +124,7 @@ Module SQL
             reader.Close()
             reader.Dispose()
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
             Succes = False
             If Debugrun Then WriteLog("[Get_player] error  " & ex.Message)
             MsgBox("[Get_player] error " & ex.Message, MsgBoxStyle.Exclamation, "Backgammon says:")
@@ -206,13 +210,14 @@ Module SQL
         '       -SCORE - 6
         '       -SpinnerState - 7 
 
+        Dim reader As SQLiteDataReader = Nothing
         Try
 
             If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim myCMD As SQLiteCommand = Connect.CreateCommand
             myCMD.CommandText = MySQL
             myCMD.Parameters.AddWithValue("@ID", GameID)
-            Dim reader As SQLiteDataReader = myCMD.ExecuteReader()
+            reader = myCMD.ExecuteReader()
 
             reader.Read()
 
@@ -237,6 +242,7 @@ Module SQL
             reader.Close()
             reader.Dispose()
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
             Succes = False
             If Debugrun Then WriteLog("[Get_SaveGames] error: " & ex.Message)
             MsgBox("[Get_SaveGames] error: " & ex.Message, MsgBoxStyle.Exclamation, "Backgammon says:")
@@ -357,12 +363,13 @@ Module SQL
     ''' </summary>
     Function Get_SaveGameList(lv As ListView) As Boolean
         Dim Succes As Boolean = False
+        Dim reader As SQLiteDataReader = Nothing
         Try
             lv.Items.Clear()
             If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim myCMD As SQLiteCommand = Connect.CreateCommand
             myCMD.CommandText = "select ID, TIMESTAMP, DESCRIPTION from SaveGames order by ID"
-            Dim reader As SQLiteDataReader = myCMD.ExecuteReader()
+            reader = myCMD.ExecuteReader()
 
             While reader.Read()
                 Dim lvi As ListViewItem = New ListViewItem
@@ -379,6 +386,7 @@ Module SQL
             reader.Close()
             reader.Dispose()
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
             If Debugrun Then WriteLog("[Get_SaveGameList] error: " & ex.Message)
             MsgBox("[Get_SaveGameList] error: " & ex.Message, MsgBoxStyle.Exclamation, "Senet-Ur says:")
         End Try
