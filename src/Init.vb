@@ -344,9 +344,8 @@ Module Init
                 End If
             End If
         Next Inx
-        ' This checks the forward list, not PossibleBackWardsMoves, to decide whether to enable
-        ' the moves button.
-        If PossibleMoves IsNot Nothing Then
+        ' The moves button shows as enabled when a backward move was found.
+        If PossibleBackWardsMoves IsNot Nothing Then
             MainFrm.moves.Image = graphics.moves_enabled.Image
         End If
         ' GetPossibleMoves normally follows this code, so please be LOOKING at that procedure before you decide what to do with this procedure.

@@ -327,7 +327,7 @@ Partial Public Class MainFrm
     Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
         ' A tick that arrives after the throw has been taken, or after the game was stopped, only
         ' switches the timer off, so no second score is drawn.
-        If Waiting4Dice = False Then
+        If Waiting4Dice = False Or GameStage = "Idle" Then
             Timer.Enabled = False
             Exit Sub
         End If

@@ -795,6 +795,7 @@ Module MainMod
             If Debugrun Then WriteLog(ex.StackTrace)
             If Debugrun Then WriteLog("----------------------")
             MsgBox("[ValidateMoveForward Error: " & ex.Message)
+            valid = False
         Finally
 
             ValidateMoveForward = valid
@@ -907,6 +908,7 @@ Module MainMod
             If Debugrun Then WriteLog(ex.StackTrace)
             If Debugrun Then WriteLog("----------------------")
             MsgBox("[ValidateMoveBackWards] Error: " & ex.Message)
+            valid = False
 
         Finally
 
