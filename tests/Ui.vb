@@ -6,7 +6,8 @@ Imports System.Threading
 
 ''' <summary>
 ''' Runs every test on one thread of its own: the program keeps its forms per thread (My.Forms),
-''' so all tests must see the same MainFrm. A test that opens a MsgBox ends by time-out.
+''' so all tests must see the same MainFrm. A test that opens a MsgBox ends by time-out unless
+''' OnMessageBox closes it.
 ''' </summary>
 Module Ui
     Private ReadOnly Work As New BlockingCollection(Of Action)
