@@ -23,9 +23,9 @@ Partial Class MainFrm
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ExitGameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GameRulesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutAgonTheQueensGuardsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutProfessorIrvingFinkelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ProfessorFinkelsAgonGameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lbl_status As System.Windows.Forms.StatusStrip
     Friend WithEvents status As System.Windows.Forms.ToolStripStatusLabel
@@ -110,10 +110,10 @@ Partial Class MainFrm
     Friend WithEvents pb_bullet As PictureBox
     Friend WithEvents pb_temp As PictureBox
     Friend WithEvents moves As PictureBox
-    Friend WithEvents ToolStripMenuItem5 As ToolStripMenuItem
+    Friend WithEvents SaveCurrentGameToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem6 As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem7 As ToolStripMenuItem
+    Friend WithEvents LoadPreviousGameToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RemoveSavedGameToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents swapfield As PictureBox
     Friend WithEvents btn_stop As PictureBox
 

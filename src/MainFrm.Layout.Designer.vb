@@ -12,15 +12,15 @@ Partial Class MainFrm
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NewGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveCurrentGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.LoadPreviousGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RemoveSavedGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.ExitGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.GameRulesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AboutAgonTheQueensGuardsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AboutProfessorIrvingFinkelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ProfessorFinkelsAgonGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.lbl_status = New System.Windows.Forms.StatusStrip()
         Me.status = New System.Windows.Forms.ToolStripStatusLabel()
@@ -199,7 +199,7 @@ Partial Class MainFrm
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewGameToolStripMenuItem, Me.ToolStripMenuItem1, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripMenuItem7, Me.ToolStripSeparator1, Me.ExitGameToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewGameToolStripMenuItem, Me.ToolStripMenuItem1, Me.SaveCurrentGameToolStripMenuItem, Me.LoadPreviousGameToolStripMenuItem, Me.RemoveSavedGameToolStripMenuItem, Me.ToolStripSeparator1, Me.ExitGameToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
         Me.FileToolStripMenuItem.Text = "File"
@@ -215,23 +215,23 @@ Partial Class MainFrm
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ToolStripMenuItem1.Size = New System.Drawing.Size(194, 6)
         '
-        'ToolStripMenuItem5
+        'SaveCurrentGameToolStripMenuItem
         '
-        Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
-        Me.ToolStripMenuItem5.Size = New System.Drawing.Size(197, 22)
-        Me.ToolStripMenuItem5.Text = "Save Current Game ..."
+        Me.SaveCurrentGameToolStripMenuItem.Name = "SaveCurrentGameToolStripMenuItem"
+        Me.SaveCurrentGameToolStripMenuItem.Size = New System.Drawing.Size(197, 22)
+        Me.SaveCurrentGameToolStripMenuItem.Text = "Save Current Game ..."
         '
-        'ToolStripMenuItem6
+        'LoadPreviousGameToolStripMenuItem
         '
-        Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
-        Me.ToolStripMenuItem6.Size = New System.Drawing.Size(197, 22)
-        Me.ToolStripMenuItem6.Text = "Load Previous Game ..."
+        Me.LoadPreviousGameToolStripMenuItem.Name = "LoadPreviousGameToolStripMenuItem"
+        Me.LoadPreviousGameToolStripMenuItem.Size = New System.Drawing.Size(197, 22)
+        Me.LoadPreviousGameToolStripMenuItem.Text = "Load Previous Game ..."
         '
-        'ToolStripMenuItem7
+        'RemoveSavedGameToolStripMenuItem
         '
-        Me.ToolStripMenuItem7.Name = "ToolStripMenuItem7"
-        Me.ToolStripMenuItem7.Size = New System.Drawing.Size(197, 22)
-        Me.ToolStripMenuItem7.Text = "Remove Saved Game ..."
+        Me.RemoveSavedGameToolStripMenuItem.Name = "RemoveSavedGameToolStripMenuItem"
+        Me.RemoveSavedGameToolStripMenuItem.Size = New System.Drawing.Size(197, 22)
+        Me.RemoveSavedGameToolStripMenuItem.Text = "Remove Saved Game ..."
         '
         'ToolStripSeparator1
         '
@@ -246,16 +246,16 @@ Partial Class MainFrm
         '
         'HelpToolStripMenuItem
         '
-        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2, Me.AboutAgonTheQueensGuardsToolStripMenuItem, Me.ToolStripMenuItem3, Me.ProfessorFinkelsAgonGameToolStripMenuItem})
+        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GameRulesToolStripMenuItem, Me.AboutAgonTheQueensGuardsToolStripMenuItem, Me.AboutProfessorIrvingFinkelToolStripMenuItem, Me.ProfessorFinkelsAgonGameToolStripMenuItem})
         Me.HelpToolStripMenuItem.Name = "HelpToolStripMenuItem"
         Me.HelpToolStripMenuItem.Size = New System.Drawing.Size(44, 20)
         Me.HelpToolStripMenuItem.Text = "Help"
         '
-        'ToolStripMenuItem2
+        'GameRulesToolStripMenuItem
         '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(292, 22)
-        Me.ToolStripMenuItem2.Text = "Game Rules ..."
+        Me.GameRulesToolStripMenuItem.Name = "GameRulesToolStripMenuItem"
+        Me.GameRulesToolStripMenuItem.Size = New System.Drawing.Size(292, 22)
+        Me.GameRulesToolStripMenuItem.Text = "Game Rules ..."
         '
         'AboutAgonTheQueensGuardsToolStripMenuItem
         '
@@ -263,11 +263,11 @@ Partial Class MainFrm
         Me.AboutAgonTheQueensGuardsToolStripMenuItem.Size = New System.Drawing.Size(292, 22)
         Me.AboutAgonTheQueensGuardsToolStripMenuItem.Text = "About Senet-Ur ..."
         '
-        'ToolStripMenuItem3
+        'AboutProfessorIrvingFinkelToolStripMenuItem
         '
-        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
-        Me.ToolStripMenuItem3.Size = New System.Drawing.Size(292, 22)
-        Me.ToolStripMenuItem3.Text = "About Professor Irving Finkel ..."
+        Me.AboutProfessorIrvingFinkelToolStripMenuItem.Name = "AboutProfessorIrvingFinkelToolStripMenuItem"
+        Me.AboutProfessorIrvingFinkelToolStripMenuItem.Size = New System.Drawing.Size(292, 22)
+        Me.AboutProfessorIrvingFinkelToolStripMenuItem.Text = "About Professor Irving Finkel ..."
         '
         'ProfessorFinkelsAgonGameToolStripMenuItem
         '

@@ -435,7 +435,7 @@ Partial Public Class MainFrm
     ''' <summary>
     ''' Help Menu
     ''' </summary>
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub GameRulesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GameRulesToolStripMenuItem.Click
         ' The help file is looked up next to the executable named in the first command-line
         ' argument, so Rules.chm must ship in the same folder.
         Dim appPath As String = IO.Path.Combine(IO.Path.GetDirectoryName(System.Environment.GetCommandLineArgs(0)), "Rules.chm")
@@ -468,7 +468,7 @@ Partial Public Class MainFrm
         End Try
     End Sub
 
-    Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
+    Private Sub AboutProfessorIrvingFinkelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutProfessorIrvingFinkelToolStripMenuItem.Click
         Finkel.ShowDialog()
     End Sub
 
@@ -556,7 +556,7 @@ Partial Public Class MainFrm
             moves.Image = graphics.moves_disabled.Image
         End If
     End Sub
-    Private Sub SaveCurrentGame(sender As Object, e As EventArgs) Handles ToolStripMenuItem5.Click
+    Private Sub SaveCurrentGame(sender As Object, e As EventArgs) Handles SaveCurrentGameToolStripMenuItem.Click
         ' Only a running game can be saved. In any other stage, the save dialog never opens.
         If GameStage <> "Running" Then
             MsgBox("One can only save running Games.", vbInformation Or vbOKOnly, "Senet-Ur says:")
@@ -566,7 +566,7 @@ Partial Public Class MainFrm
         ' A cancel in Savegame is only cleared here, because there is nothing else to undo.
         If CancelWasPressed Then CancelWasPressed = False
     End Sub
-    Private Sub LoadPreviousGame_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem6.Click
+    Private Sub LoadPreviousGame_Click(sender As Object, e As EventArgs) Handles LoadPreviousGameToolStripMenuItem.Click
         If GameStage = "Running" Then
             Dim Answer As MsgBoxResult
             Answer = MsgBox("Realy stop current game and restore a previous game?", vbYesNo Or vbQuestion, Title:="Game interrupted by user")
@@ -583,7 +583,7 @@ Partial Public Class MainFrm
         ' clean.
         If CancelWasPressed Then CancelWasPressed = False
     End Sub
-    Private Sub RemovesavedGame_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem7.Click
+    Private Sub RemovesavedGame_Click(sender As Object, e As EventArgs) Handles RemoveSavedGameToolStripMenuItem.Click
         RemoveSaveGames.ShowDialog()
     End Sub
     Private Sub btn_stop_Click(sender As Object, e As EventArgs) Handles btn_stop.Click
