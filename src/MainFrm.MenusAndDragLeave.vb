@@ -8,10 +8,10 @@ Partial Public Class MainFrm
     End Sub
     Private Sub p19_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles p19.DragDrop
         ' The drag data is expected to hold the source PictureBox. If another kind of data is
-        ' dropped, GetData gives Nothing and soureBox is Nothing.
-        Dim soureBox As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
+        ' dropped, GetData gives Nothing and sourceBox is Nothing.
+        Dim sourceBox As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
         Dim destinationBox As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, soureBox, destinationBox)
+        DoBoardDragDrop(sender, e, sourceBox, destinationBox)
     End Sub
 
     Private Sub p19_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles p19.MouseMove
@@ -32,9 +32,9 @@ Partial Public Class MainFrm
         DoBoardDragEnter(sender, e, PB)
     End Sub
     Private Sub purple_home6_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles purple_home6.DragDrop
-        Dim soureBox As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
+        Dim sourceBox As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
         Dim destinationBox As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, soureBox, destinationBox)
+        DoBoardDragDrop(sender, e, sourceBox, destinationBox)
     End Sub
 
     Private Sub purple_home6_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles purple_home6.MouseMove
@@ -55,9 +55,9 @@ Partial Public Class MainFrm
         DoBoardDragEnter(sender, e, PB)
     End Sub
     Private Sub p18_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles p18.DragDrop
-        Dim soureBox As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
+        Dim sourceBox As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
         Dim destinationBox As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, soureBox, destinationBox)
+        DoBoardDragDrop(sender, e, sourceBox, destinationBox)
     End Sub
 
     Private Sub p18_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles p18.MouseMove
@@ -492,12 +492,12 @@ Partial Public Class MainFrm
             ' A MoveIndex of -1 means no move was picked in MovesFrm, and the board is left
             ' untouched.
             If MoveIndex <> -1 Then
-                Dim dummyPicBox As PictureBox = (PossibleMoves(MoveIndex).Source)
+                Dim sourceBox As PictureBox = (PossibleMoves(MoveIndex).Source)
                 Dim destinationBox As PictureBox = (PossibleMoves(MoveIndex).Destination)
                 ' The chosen move is played through the same routine as a manual drop. The
                 ' destination box stands in for the sender, and the event args are Nothing, so
                 ' DoBoardDragDrop must allow for a missing e on this path.
-                DoBoardDragDrop(destinationBox, Nothing, dummyPicBox, destinationBox)
+                DoBoardDragDrop(destinationBox, Nothing, sourceBox, destinationBox)
             End If
         ElseIf PossibleBackWardsMoves IsNot Nothing Then
             ' PossibleMoves is Nothing on this path, so the backward moves are copied into it to
@@ -518,7 +518,6 @@ Partial Public Class MainFrm
                         PossibleBackWardsMoves(index) = PossibleMoves(index)           're-store 
                     Next
                     PossibleMoves = Nothing
-                    PossibleMoves = Nothing
                     MovesFrm.ShowDialog()
 
                 Case "Red"
@@ -527,16 +526,15 @@ Partial Public Class MainFrm
                         PossibleBackWardsMoves(index) = PossibleMoves(index)             're-store
                     Next
                     PossibleMoves = Nothing
-                    PossibleMoves = Nothing
                     MovesFrm.ShowDialog()
             End Select
             System.Windows.Forms.Application.DoEvents()
             ' MoveIndex here indexes PossibleBackWardsMoves, not PossibleMoves, because
             ' PossibleMoves was cleared before the dialog.
             If MoveIndex <> -1 Then
-                Dim dummyPicBox As PictureBox = (PossibleBackWardsMoves(MoveIndex).Source)
+                Dim sourceBox As PictureBox = (PossibleBackWardsMoves(MoveIndex).Source)
                 Dim destinationBox As PictureBox = (PossibleBackWardsMoves(MoveIndex).Destination)
-                DoBoardDragDrop(destinationBox, Nothing, dummyPicBox, destinationBox)
+                DoBoardDragDrop(destinationBox, Nothing, sourceBox, destinationBox)
             End If
         End If
     End Sub
