@@ -6,9 +6,6 @@ Module MainMod
         ByVal PawnInx As Integer,
         ByVal PawnInxOnDestination As Integer)
 
-        Dim PawnSource As PawnRecord = Pawns(PawnInx)
-        Dim PawnDestination As PawnRecord = Pawns(PawnInxOnDestination)
-
         MainFrm.swapfield.Visible = True
 
         ' Three-way rotation through swapfield, as with a temporary variable. The image on
@@ -159,7 +156,7 @@ Module MainMod
 
                         MainFrm.pctCurrPlayer.Select()
 
-                        If PlayerSequence(CurrentPlayer).myTypeOfPlayer = "Computer Opponent" Then
+                        If PlayerSequence(CurrentPlayer).myTypeOfPlayer = Init.ComputerOpponent Then
                             MainFrm.btn_spinner_Click(vbNull, Nothing)
                         End If
 
@@ -488,10 +485,10 @@ Module MainMod
 
         Select Case PlayerSequence(CurrentPlayer).myTypeOfPlayer
 
-            Case "Human Opponent"
+            Case Init.HumanOpponent
                 MainFrm.txt_info.Text = PlayerSequence(CurrentPlayer).myAlias & ", throw the dice."
                 Info(PlayerSequence(CurrentPlayer).myAlias & ", throw the dice.")
-            Case "Computer Opponent"
+            Case Init.ComputerOpponent
                 MainFrm.txt_info.Text = "Computer Opponent " & PlayerSequence(CurrentPlayer).myAlias & " casts the dice."
                 Info("Computer Opponent " & PlayerSequence(CurrentPlayer).myAlias & " casts the die.")
 
@@ -543,7 +540,7 @@ Module MainMod
 
             End If
 
-            If PlayerSequence(CurrentPlayer).myTypeOfPlayer = "Computer Opponent" Then
+            If PlayerSequence(CurrentPlayer).myTypeOfPlayer = Init.ComputerOpponent Then
 
                 Select Case PlayerSequence(CurrentPlayer).myColor
 
@@ -979,8 +976,6 @@ Module MainMod
 
             MainFrm.pb_temp.Visible = True
 
-            Dim startx As Single
-            Dim starty As Single
             Dim Slope As Single
             Dim dx As Long
             Dim x As Single
@@ -1002,11 +997,6 @@ Module MainMod
             Dim y1 As Long = MainFrm.pb_temp.Location.Y
             Dim x2 As Long = Bestemming.Location.X
             Dim y2 As Long = Bestemming.Location.Y
-
-            x1 = MainFrm.pb_temp.Location.X
-            y1 = MainFrm.pb_temp.Location.Y
-            x2 = Bestemming.Location.X
-            y2 = Bestemming.Location.Y
 
             If y1 = y2 Then
                 'we gaan alleen naar rechts of links
@@ -1078,8 +1068,7 @@ Module MainMod
 
     Public Function GetErrorLineNumber(ByRef ex As Exception) As String
 
-        Dim trace = New StackTrace(True)
-        trace = New StackTrace(ex, True)
+        Dim trace = New StackTrace(ex, True)
         ' The line number comes from the frame that threw; it is 0 when no debug symbols are
         ' available.
         GetErrorLineNumber = "Error at Line: " & trace.GetFrame(0).GetFileLineNumber().ToString()
