@@ -84,7 +84,7 @@ Module Init
         Dim VictimInx As Integer
     End Structure
 
-    ' Connection to SQLLITE
+    ' Connection to SQLite
     Public Connect As New SQLiteConnection("Data Source=Senet-Ur.db;version=3;")
 
     Public PurpleValue As Integer = 0
@@ -212,10 +212,10 @@ Module Init
                 PbName = "House of Rebirth (1)"
 
             Case 2, 3, 4
-                PbName = "Entry-row (" & CellNr.ToString & ")"
+                PbName = "Entry-row (" & CellNr & ")"
 
             Case 5, 9, 13, 17
-                PbName = "Safeplace Rosette (" & CellNr.ToString & ")"
+                PbName = "Safeplace Rosette (" & CellNr & ")"
 
             Case 18
                 PbName = "House of Happiness (18)"
@@ -236,7 +236,7 @@ Module Init
                 PbName = "Bear off to Finish (23)"
 
             Case Else
-                PbName = "War-Zone (" & CellNr.ToString & ")"
+                PbName = "War-Zone (" & CellNr & ")"
 
         End Select
 
@@ -250,7 +250,7 @@ Module Init
         Dim Inx As Integer = 0
         Dim CurPlyr As String = PlayerSequence(CurrentPlayer).myColor
         Dim OriginalDest As PictureBox = Nothing
-        Dim Steps As Integer = 0
+        Dim DestinationNumber As Integer = 0
         Dim KillPossible As Boolean = False
         ' Both lists are cleared, so calling this after GetPossibleBackWardsMoves discards the
         ' backward moves that procedure just collected.
@@ -270,7 +270,7 @@ Module Init
             If Pawns(Inx).MyColor = CurPlyr And Pawns(Inx).Finished = False Then
                 Pawns(Inx).CanMove = False
                 Pawns(Inx).Destination = Nothing
-                If ValidateMoveForward(Inx, Pawns(Inx).MyCurrentLocation, Steps, OriginalDest, KillPossible) = True Then
+                If ValidateMoveForward(Inx, Pawns(Inx).MyCurrentLocation, DestinationNumber, OriginalDest, KillPossible) = True Then
                     ' Cnt always ends as the last filled index. The first hit sizes the array to
                     ' one element (index 0), and each later hit grows it by one. If no pawn can
                     ' move, PossibleMoves stays Nothing, and callers must test for that before
@@ -310,8 +310,8 @@ Module Init
         Dim Inx As Integer = 0
         Dim CurPlyr As String = PlayerSequence(CurrentPlayer).myColor
         Dim OriginalDest As PictureBox = Nothing
-        Dim Steps As Integer = 0
-        ' Counts the number of steps forward. Needed for validation rules
+        Dim DestinationNumber As Integer = 0
+        ' Receives the number of the destination cell from the validation; it is not read here.
         If PossibleBackWardsMoves IsNot Nothing Then
             PossibleBackWardsMoves = Nothing
             Erase PossibleBackWardsMoves
@@ -324,7 +324,7 @@ Module Init
             Pawns(Inx).Destination = Nothing
             ' Pawns still on a home cell are never offered a backward move.
             If Pawns(Inx).MyColor = CurPlyr And Pawns(Inx).Finished = False And InStr(Pawns(Inx).MyCurrentLocation.Name, "home") = 0 Then
-                If ValidateMoveBackWards(Inx, Pawns(Inx).MyCurrentLocation, Steps, OriginalDest) = True Then
+                If ValidateMoveBackWards(Inx, Pawns(Inx).MyCurrentLocation, DestinationNumber, OriginalDest) = True Then
                     If PossibleBackWardsMoves Is Nothing Then
                         ReDim PossibleBackWardsMoves(Cnt)
                     Else
