@@ -40,7 +40,7 @@ Module SimMod
             'Sort the moves by descending profit
             Dim sortnr As Long
             Dim switchcnt As Integer
-            Dim kl As PossibleMovesRecord
+            Dim SwapMove As PossibleMovesRecord
             Dim SwapNr As Long
 
             sortnr = PossibleMoves.Length - 1
@@ -58,9 +58,9 @@ Module SimMod
                     SwapNr = rowcnt + sortnr
                     ' Larger Profit moves toward index 0. Equal profits are never swapped.
                     If PossibleMoves(rowcnt).Profit < PossibleMoves(SwapNr).Profit Then
-                        kl = PossibleMoves(rowcnt)
+                        SwapMove = PossibleMoves(rowcnt)
                         PossibleMoves(rowcnt) = PossibleMoves(SwapNr)
-                        PossibleMoves(SwapNr) = kl
+                        PossibleMoves(SwapNr) = SwapMove
                         switchcnt = switchcnt + 1
                     End If
                 Next
@@ -102,7 +102,7 @@ Module SimMod
             'Sort the moves by descending profit
             Dim sortnr As Long
             Dim switchcnt As Integer
-            Dim kl As PossibleMovesRecord
+            Dim SwapMove As PossibleMovesRecord
             Dim SwapNr As Long
 
             sortnr = PossibleMoves.Length - 1
@@ -117,9 +117,9 @@ Module SimMod
                 For rowcnt = 0 To (PossibleMoves.Length - 1 - sortnr)
                     SwapNr = rowcnt + sortnr
                     If PossibleMoves(rowcnt).Profit < PossibleMoves(SwapNr).Profit Then
-                        kl = PossibleMoves(rowcnt)
+                        SwapMove = PossibleMoves(rowcnt)
                         PossibleMoves(rowcnt) = PossibleMoves(SwapNr)
-                        PossibleMoves(SwapNr) = kl
+                        PossibleMoves(SwapNr) = SwapMove
                         switchcnt = switchcnt + 1
                     End If
                 Next
